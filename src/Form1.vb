@@ -26,7 +26,7 @@ Public Class Form1
     Private Declare Function GetKeyPress Lib "user32" _
     Alias "GetAsyncKeyState" (ByVal key As Integer) As Integer
 
-    Private Declare Auto Function FindWindow Lib "user32" Alias "FindWindow" (ByVal className As String, ByVal caption As String) As IntPtr
+    Friend Declare Auto Function FindWindow Lib "user32" Alias "FindWindow" (<MarshalAs(UnmanagedType.LPTStr)> ByVal className As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal caption As String) As IntPtr
 
     Private Const DISABLE_SOUNDS As Integer = 21
     Private Const SET_FEATURE_ON_PROCESS As Integer = 2
@@ -181,7 +181,7 @@ Public Class Form1
                         Return
                     End If
 
-                    If game.IndexOf("tag=TURN_START") And game.IndexOf("local=True") Then
+                    If game.IndexOf("tag=TURN_START") > -1 And game.IndexOf("local=True") > -1 Then
 
                         time = Val(game.Substring(game.IndexOf("value=", game.IndexOf("tag=TURN_START")) + "value=".Length, 50))
 
@@ -339,6 +339,15 @@ Public Class Form1
         Finally
 
         End Try
+    End Sub
+
+    Private Sub webupdate()
+        If card1 = "" Or card2 = "" Or card3 = "" Then Return
+        WebBrowser1.Document.GetElementById("card1").SetAttribute("value", card1)
+        WebBrowser1.Document.GetElementById("card2").SetAttribute("value", card2)
+        WebBrowser1.Document.GetElementById("card3").SetAttribute("value", card3)
+        WebBrowser1.Document.InvokeScript("webupdate")
+        scanrunning = False
     End Sub
 
     Private Sub updatet4()
@@ -1537,7 +1546,7 @@ Public Class Form1
             Me.WebBrowser1.WebBrowserShortcutsEnabled = False
 
             Me.WebBrowser1.ObjectForScripting = Me ' needs <System.Runtime.InteropServices.ComVisibleAttribute(True)> on the form
-            Me.WebBrowser1.Navigate("http://www.valdator.example/clientv3.php?clientid=" & clientid & "&v=" & My.Application.Info.Version.ToString)
+            Me.WebBrowser1.Navigate("http://www.valdator.example/clientv3.php?clientid=" & My.Settings.clientid & "&v=" & My.Application.Info.Version.ToString)
 
             NotifyIcon1.BalloonTipTitle = "Valdator"
 

@@ -1,0 +1,26 @@
+Imports System.Reflection
+Imports NUnit.Framework
+
+<TestFixture>
+Public Class ScanTests
+
+    ' J2's matching: th_dostuff reads slot 1 of the capture against every card picture.
+    <Test>
+    Public Sub SlotMatchesItsCardOrIsUnknown()
+        Dim form = Main
+        Dim scan As MethodInfo = GetType(ValdaTor.Form1).GetMethod("th_dostuff", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+        ValdaTor.hsimage = DraftPicture("1a9tJoW")
+        scan.Invoke(form, Nothing)
+        Assert.AreEqual(ValdaTor._cards(ValdaTor.card1), form.Label1.Text)
+        Assert.IsTrue(New AForge.Imaging.ExhaustiveTemplateMatching(0.99).ProcessImage(
+            ValdaTor.My.Resources.ResourceManager.GetObject("card_" & ValdaTor.card1),
+            ValdaTor.My.Resources.ResourceManager.GetObject("card_1a9tJoW")).Length > 0)
+
+        ValdaTor.hsimage = DraftPicture()
+        scan.Invoke(form, Nothing)
+        Assert.AreEqual("default-grey", ValdaTor.card1)
+        Assert.AreEqual("Unknown", form.Label1.Text)
+    End Sub
+
+End Class
