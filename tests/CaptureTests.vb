@@ -8,7 +8,7 @@ Public Class CaptureTests
     <Test>
     Public Sub GameWindowIsFoundAndCapturedBothWays()
         Assert.AreEqual(0, CInt(ValdaTor.getHShandle()))
-        Dim picture As Bitmap = DraftPicture(Nothing, "0ibKApG")
+        Dim picture As Bitmap = DraftPicture(True, Nothing, "0ibKApG")
         Using game = OpenGame(picture)
             Dim handle As IntPtr = ValdaTor.getHShandle()
             Assert.AreNotEqual(0, CInt(handle))

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports NUnit.Framework
 
@@ -44,18 +45,63 @@ Module Helpers
         Return game
     End Function
 
-    ' A 1024 x 768 draft screen: dark, with the picture of the named card in each slot that
-    ' names one.
-    Public Function DraftPicture(ParamArray cards As String()) As Drawing.Bitmap
+    ' A 1024 x 768 draft screen: dark, with the marks the program looks for on the draft screen
+    ' (unless marks is False) and the picture of the named card in each slot that names one.
+    Public Function DraftPicture(ByVal marks As Boolean, ParamArray cards As String()) As Drawing.Bitmap
         Dim pic As New Drawing.Bitmap(1024, 768)
         Using g As Drawing.Graphics = Drawing.Graphics.FromImage(pic)
             g.Clear(Drawing.Color.FromArgb(40, 60, 90))
+            If marks Then
+                g.DrawImageUnscaled(ValdaTor.My.Resources._1408034607_530_540_150_115, 540, 530)
+                g.DrawImageUnscaled(ValdaTor.My.Resources._1408042755_430_590_50_30, 590, 430)
+            End If
             For slot As Integer = 0 To cards.Length - 1
                 If cards(slot) IsNot Nothing Then g.DrawImageUnscaled(ValdaTor.My.Resources.ResourceManager.GetObject("card_" & cards(slot)), 175 + 198 * slot, 190)
             Next
         End Using
         Return pic
     End Function
+
+    ' Loads a page into Form1's browser and waits for DocumentCompleted.
+    Public Sub LoadPage(ByVal url As String)
+        Dim done As Boolean = False
+        Dim completed As WebBrowserDocumentCompletedEventHandler = Sub(s, e) done = True
+        Pump(Function() Not Main.WebBrowser1.IsBusy, 15)
+        AddHandler Main.WebBrowser1.DocumentCompleted, completed
+        Main.WebBrowser1.Navigate(url)
+        Pump(Function() done And Not Main.WebBrowser1.IsBusy, 15)
+        RemoveHandler Main.WebBrowser1.DocumentCompleted, completed
+    End Sub
+
+    Public Function PageElement(ByVal id As String) As HtmlElement
+        Return Main.WebBrowser1.Document.GetElementById(id)
+    End Function
+
+    ' The calls the program makes into its pages from now on, as the stand-in engine prints them.
+    Public Function PageCalls() As StringWriter
+        Dim calls As New StringWriter
+        Console.SetOut(calls)
+        Return calls
+    End Function
+
+    ' F2 as Windows hands it to Form1: WM_HOTKEY with the id Form1 registered.
+    Public Sub F2()
+        Dim hotkey As Message = Message.Create(Main.Handle, ValdaTor.Form1.WM_HOTKEY, New IntPtr(100), IntPtr.Zero)
+        GetType(ValdaTor.Form1).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, New Object() {hotkey})
+    End Sub
+
+    ' Answers the next modal dialogs (message boxes, the folder dialog) in turn, as a user would.
+    Public Sub Answer(ParamArray results As DialogResult())
+        Dim pending As New Queue(Of DialogResult)(results)
+        Dim clicker As New Timer With {.Interval = 300}
+        AddHandler clicker.Tick, Sub()
+                                     Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal And f.Visible)
+                                     If dialog Is Nothing Then Return
+                                     dialog.DialogResult = pending.Dequeue()
+                                     If pending.Count = 0 Then clicker.Dispose()
+                                 End Sub
+        clicker.Start()
+    End Sub
 
     ' A game folder with Hearthstone.exe and Hearthstone_Data\output_log.txt holding the log.
     Public Function GameFolder(ByVal log As String) As String

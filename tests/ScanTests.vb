@@ -10,14 +10,14 @@ Public Class ScanTests
         Dim form = Main
         Dim scan As MethodInfo = GetType(ValdaTor.Form1).GetMethod("th_dostuff", BindingFlags.NonPublic Or BindingFlags.Instance)
 
-        ValdaTor.hsimage = DraftPicture("1a9tJoW")
+        ValdaTor.hsimage = DraftPicture(False, "1a9tJoW")
         scan.Invoke(form, Nothing)
         Assert.AreEqual(ValdaTor._cards(ValdaTor.card1), form.Label1.Text)
         Assert.IsTrue(New AForge.Imaging.ExhaustiveTemplateMatching(0.99).ProcessImage(
             ValdaTor.My.Resources.ResourceManager.GetObject("card_" & ValdaTor.card1),
             ValdaTor.My.Resources.ResourceManager.GetObject("card_1a9tJoW")).Length > 0)
 
-        ValdaTor.hsimage = DraftPicture()
+        ValdaTor.hsimage = DraftPicture(False)
         scan.Invoke(form, Nothing)
         Assert.AreEqual("default-grey", ValdaTor.card1)
         Assert.AreEqual("Unknown", form.Label1.Text)

@@ -261,7 +261,14 @@ Namespace Mono.WebKit
             Go(current)
         End Sub
 
+        ' Mono's Control.OnEnabledChanged (a modal dialog disables the form) repaints through
+        ' Refresh, which WebBrowser makes a reload that first drops the document; the IE engine
+        ' keeps the page then, so it is handed back as it is.
         Public Sub Reload(opt As ReloadOption)
+            If New Diagnostics.StackTrace().GetFrames().Any(Function(f) f.GetMethod().Name = "OnEnabledChanged") Then
+                GetType(WebBrowserBase).GetField("documentReady", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Host, True)
+                Return
+            End If
             Go(current)
         End Sub
 
