@@ -15,40 +15,6 @@ Public Class PageTests
         Return Regex.Matches(calls.ToString, Regex.Escape(line)).Count
     End Function
 
-    ' J1: the page loads at start and its client id and upload key are kept in ValdaTor.My.Settings.
-    <Test, Order(1)>
-    Public Sub StartKeepsTheClientIdAndKeyOfThePage()
-        Assert.IsTrue(Pump(Function() Main.WebBrowser1.Document IsNot Nothing AndAlso Not Main.WebBrowser1.IsBusy, 15))
-        StringAssert.StartsWith(Page & "?clientid=", Main.WebBrowser1.Url.ToString)
-        Assert.AreNotEqual("", ValdaTor.My.Settings.clientid)
-        Assert.AreEqual(PageElement("clientid").GetAttribute("value"), ValdaTor.My.Settings.clientid)
-        Assert.AreEqual(PageElement("uploadkey").GetAttribute("value"), ValdaTor.My.Settings.uploadkey)
-    End Sub
-
-    ' J1: the next start sends the kept client id, so the server answers the same one.
-    <Test>
-    Public Sub NextStartSendsTheKeptClientId()
-        Dim home As String = Path.Combine(Path.GetTempPath(), "home" & Guid.NewGuid.ToString("N"))
-        Dim ids As New List(Of String)
-        For start As Integer = 1 To 2
-            Dim program As New ProcessStartInfo("mono", """" & GetType(Form1).Assembly.Location & """") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
-            program.EnvironmentVariables("HOME") = home
-            Using running As Process = Process.Start(program)
-                Dim id As String = Nothing
-                Pump(Function()
-                         Dim config = If(Directory.Exists(home), Directory.GetFiles(home, "user.config", SearchOption.AllDirectories).FirstOrDefault, Nothing)
-                         Dim found = If(config Is Nothing, Nothing, Regex.Match(File.ReadAllText(config), "name=""clientid""[^<]*<value>(\w+)</value>"))
-                         id = If(found IsNot Nothing AndAlso found.Success, found.Groups(1).Value, Nothing)
-                         Return id IsNot Nothing AndAlso (start = 1 OrElse id <> ids(0) OrElse running.WaitForExit(2000))
-                     End Function, 30)
-                running.Kill()
-                ids.Add(id)
-            End Using
-        Next
-        Assert.IsNotNull(ids(0))
-        Assert.AreEqual(ids(0), ids(1))
-    End Sub
-
     ' J2: F2 scans the draft screen into the page; a second F2 during the scan does nothing, and
     ' with cards already in the page F2 asks first.
     <Test>

@@ -295,7 +295,8 @@ Namespace Mono.WebKit
 
         Friend Sub NewWindow(url As String)
             Px.Fire("StatusChanged", New StatusChangedEventArgs(url, 0)) ' WebBrowser.StatusText
-            Px.Fire("CreateNewWindow", New CreateNewWindowEventArgs(False)) ' WebBrowser.NewWindow; its Cancel is returned
+            ' WebBrowser.NewWindow answers its Cancel; a window that is not cancelled is printed as opened.
+            If Not CBool(Px.Fire("CreateNewWindow", New CreateNewWindowEventArgs(False))) Then WebBrowser.Print(FormName, "window.open(""" & url & """)")
         End Sub
 
         ' On a pool thread; a failed load still completes, with an empty page.
