@@ -13,7 +13,7 @@ dotnet build tests/ValdaTor.Tests.vbproj -c Release -v q -nologo
 console=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/nunit.consolerunner/3.22.0/tools/nunit3-console.exe)
 run=$(mktemp -d)
 set +e
-HOME="$run" MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit http_proxy=http://127.0.0.1:8377 \
+HOME="$run" MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit http_proxy=http://127.0.0.1:8377 PATH="$PWD/stubs/desktop:$PATH" \
   xvfb-run -a -s "-screen 0 1920x1080x24" mono "$console" bin/ValdaTor.Tests.dll --inprocess --workers=0 --noresult \
   --work="$run" | tee "$run/out.txt"
 passed=$(sed -n 's/.*Passed: \([0-9]*\).*/\1/p' "$run/out.txt" | head -1)

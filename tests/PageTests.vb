@@ -148,4 +148,21 @@ Public Class PageTests
         Main.Timer5.Enabled = False
     End Sub
 
+    ' J8: screenshots of the game window and of its deck list go into the page's preview, and
+    ' from there through preview.jpg to the image viewer.
+    <Test>
+    Public Sub ScreenshotsGoIntoThePreview()
+        LoadPage(Page)
+        Using game = OpenGame(DraftPicture(True))
+            Main.screenshot_take_window()
+            StringAssert.StartsWith("data:image/gif;base64,", PageElement("screenshot_preview").GetAttribute("src"))
+            Assert.AreEqual(New Drawing.Size(1024, 768), Base64ToImage(PageElement("screenshot_preview").GetAttribute("src").Substring(22)).Size)
+            Assert.AreEqual("False", PageElement("screenshot_save").GetAttribute("disabled"))
+            Main.screenshot_take_deck()
+            Assert.AreEqual(New Drawing.Size(190, 640), Base64ToImage(PageElement("screenshot_preview").GetAttribute("src").Substring(22)).Size)
+            Main.screenshot_preview()
+            Assert.IsFalse(Application.OpenForms.OfType(Of ErrorBox).Any)
+        End Using
+    End Sub
+
 End Class

@@ -1,5 +1,6 @@
-' Stand-in for the maker's server www.valdator.example, www.deckstats.example and api.imgur.com,
-' for local runs and tests. This file: the routes and what they answer.
+' Stand-in for the maker's server www.valdator.example and for www.deckstats.example, for local runs
+' and tests (https, such as api.imgur.com, is refused).
+' This file: the routes and what they answer.
 '
 ' Pages are well-formed XHTML (one <html> root, no DOCTYPE, no namespace, no &nbsp;, scripts wrapped in
 ' //<![CDATA[ ... //]]>) because the stand-in browser engine loads them with System.Xml.XmlDocument and
@@ -29,7 +30,6 @@ Module Pages
                 Return New Resp(200, "text/plain; charset=utf-8", If(Server.Store.Offline, "0", "1"))
             Case host = "valdator.example" AndAlso r.Path = "/replays/upload.php" : Return Upload(r)
             Case host = "deckstats.example" AndAlso r.Path = "/deckpopout.php" : Return DeckPopout(r)
-            Case host = "api.imgur.com" AndAlso (r.Path = "/3/image.xml" OrElse r.Path = "/3/image") : Return Imgur(r)
         End Select
         Return NotFound(r)
     End Function
@@ -268,28 +268,4 @@ function builddeck() {
         Return Page(200, "Deck " & id, script, $"<h1>Deck {id}</h1>{vbLf}<table id='list'>{vbLf}{rows}{vbLf}</table>", "deck " & id)
     End Function
 
-    ' ---- https://api.imgur.com/3/image.xml ----
-    ' Reached only as plain http (see Route: an https request arrives as CONNECT, which is refused).
-    Function Imgur(r As Req) As Resp
-        Dim fail = Function(code As Integer, msg As String) New Resp(code, "text/xml; charset=utf-8",
-            $"<?xml version=""1.0"" encoding=""utf-8""?>{vbLf}<data type=""array"" success=""0"" status=""{code}""><error>{X(msg)}</error><request>{X(r.Path)}</request><method>{r.Method}</method></data>", "imgur error: " & msg)
-        If r.Method <> "POST" Then Return fail(405, "POST an image")
-        Dim auth = r.H("Authorization").Trim()
-        If Not Regex.IsMatch(auth, "^(Client-ID|Bearer) +\S+$") Then Return fail(401, "Authentication required")
-        Dim form As New Dictionary(Of String, String)(StringComparer.Ordinal)
-        Server.ParseForm(Latin1.GetString(r.Body), form)
-        Dim img As Byte() = Nothing
-        Try
-            img = Convert.FromBase64String(If(form.ContainsKey("image"), form("image"), ""))
-        Catch ex As FormatException
-        End Try
-        If img Is Nothing OrElse img.Length < 4 Then Return fail(400, "Invalid image: send form field image as base64")
-        Dim ext = If(img(0) = &HFF AndAlso img(1) = &HD8, "jpg", If(img(0) = &H89 AndAlso img(1) = &H50, "png", If(img(0) = &H47 AndAlso img(1) = &H49, "gif", "")))
-        If ext = "" Then Return fail(400, "Invalid image: not a JPEG, PNG or GIF")
-        Dim id = Server.Store.KeepImage(img, ext)
-        Dim title = If(form.ContainsKey("title"), form("title"), "")
-        Dim mime = If(ext = "jpg", "image/jpeg", "image/" & ext)
-        Return New Resp(200, "text/xml; charset=utf-8", $"<?xml version=""1.0"" encoding=""utf-8""?>
-<data type=""array"" success=""1"" status=""200""><id>{id}</id><title>{X(title)}</title><datetime>{CLng((DateTime.UtcNow - New DateTime(1970, 1, 1)).TotalSeconds)}</datetime><type>{mime}</type><size>{img.Length}</size><link>http://i.imgur.example/{id}.{ext}</link></data>", "imgur image " & id & " (" & img.Length & " bytes)")
-    End Function
 End Module

@@ -1,5 +1,6 @@
-' Stand-in for the maker's server www.valdator.example, www.deckstats.example and api.imgur.com,
-' for local runs and tests. This file: start-up, stdin commands, the HTTP/1.1 plumbing and the
+' Stand-in for the maker's server www.valdator.example and for www.deckstats.example, for local runs
+' and tests (https, such as api.imgur.com, is refused).
+' This file: start-up, stdin commands, the HTTP/1.1 plumbing and the
 ' state kept in the data folder. The answers themselves are in Pages.vb.
 '
 ' Run: mono bin/StandInServer.exe [port] [datafolder]     (port 8377, data folder "serverdata" beside the exe)
@@ -254,7 +255,6 @@ End Module
 ' What the server remembers, all under the data folder:
 '   clients.txt          one line per issued client: clientid TAB uploadkey TAB draft number
 '   replays/index.txt    one line per accepted replay: md5 TAB uploadkey TAB UTC time; replays/MD5.gz the upload
-'   images/ID.jpg        images posted to the imgur route
 Public Class Store
     Public Class Client
         Public Id, Key As String, Draft As Integer
@@ -270,7 +270,6 @@ Public Class Store
     Sub New(folder As String)
         Me.Folder = folder
         Directory.CreateDirectory(IO.Path.Combine(folder, "replays"))
-        Directory.CreateDirectory(IO.Path.Combine(folder, "images"))
         For Each f In Lines("clients.txt")
             If f.Length >= 2 Then clients(f(0)) = New Client With {.Id = f(0), .Key = f(1), .Draft = If(f.Length > 2, Math.Max(1, Val(f(2))), 1)}
         Next
@@ -363,17 +362,6 @@ Public Class Store
             File.AppendAllText(IO.Path.Combine(Folder, "replays", "index.txt"), md5 & vbTab & key & vbTab & DateTime.UtcNow.ToString("s") & vbLf)
             replays(md5) = key
             Return True
-        End SyncLock
-    End Function
-
-    Function KeepImage(data As Byte(), ext As String) As String
-        SyncLock Me
-            Dim id As String
-            Do
-                id = RandomText(7, "0123456789abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ")
-            Loop While Directory.GetFiles(IO.Path.Combine(Folder, "images"), id & ".*").Length > 0
-            File.WriteAllBytes(IO.Path.Combine(Folder, "images", id & "." & ext), data)
-            Return id
         End SyncLock
     End Function
 End Class
