@@ -123,8 +123,8 @@ Module Module1
 
     ''' <summary>
     ''' The deck picture: the deck list cut at x, y (width x height) shown as its class banner
-    ''' (the top class_height_y2 rows) above its card list (list_height rows from class_height_y
-    ''' of the window on).
+    ''' (the top class_height_y2 rows, the class emblem that the class_* arguments place included)
+    ''' above its card list (list_height rows from class_height_y of the window on).
     ''' </summary>
     Public Function img_add(ByVal img As Image, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal class_height_y As Integer, ByVal list_height As Integer, ByVal class_height_y2 As Integer, ByVal class_width_x As Integer, ByVal class_width_x2 As Integer, ByVal class_rectangle_width As Integer, ByVal class_rectangle_height As Integer, ByVal class_rectangle_mid_width As Integer) As Bitmap
         Dim deck As New Bitmap(width, class_height_y2 + list_height)

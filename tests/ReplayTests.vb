@@ -5,10 +5,14 @@ Imports NUnit.Framework
 <TestFixture>
 Public Class ReplayTests
 
+    Const FilenameLine As String = "(Filename: C:/buildslave/unity/build/artifacts/generated/common/runtime/UnityEngineDebugBindings.gen.cpp Line: 10042)"
+
+    ' The first turn stands at an index that shares no bit with local=True's: the two are looked
+    ' for one by one, not And-ed.
     Public Const Game As String =
         "[Power] GameState.DebugPrintPower() - CREATE_GAME" & vbCrLf &
         "[Zone] ZoneChangeList.ProcessChanges() - id=1 local=True [name=Wisp id=4 zone=HAND zonePos=0 cardId=CS2_231 player=1] zone from  -> FRIENDLY HAND" & vbCrLf &
-        "Filename: C:\Program Files\Hearthstone\Hearthstone_Data\Managed\Assembly.dll" & vbCrLf &
+        FilenameLine & vbCrLf &
         "[Power] GameState.DebugPrintPower() - TAG_CHANGE Entity=GameEntity tag=TURN_START value=1408034607" & vbCrLf &
         "[Power] GameState.DebugPrintPower() - TAG_CHANGE Entity=GameEntity tag=STEP value=FINAL_GAMEOVER" & vbCrLf
 
@@ -43,7 +47,7 @@ Public Class ReplayTests
         Dim replay As String = Path.Combine(Recorded, ValdaTor.MD5StringHash("1408034607") & ".gz")
         Assert.AreEqual({replay}, Directory.GetFiles(Recorded))
         Using reader As New StreamReader(New GZipStream(File.OpenRead(replay), CompressionMode.Decompress))
-            Assert.AreEqual(Game.Replace("Filename: C:\Program Files\Hearthstone\Hearthstone_Data\Managed\Assembly.dll" & vbCrLf, "") & vbCrLf, reader.ReadToEnd)
+            Assert.AreEqual(Game.Replace(FilenameLine & vbCrLf, "") & vbCrLf, reader.ReadToEnd)
         End Using
     End Sub
 
