@@ -149,7 +149,7 @@ Public Class PageTests
     End Sub
 
     ' J8: screenshots of the game window and of its deck list go into the page's preview, and
-    ' from there through preview.jpg to the image viewer.
+    ' from there through preview.jpg to the image viewer, and through the save dialog to a file.
     <Test>
     Public Sub ScreenshotsGoIntoThePreview()
         LoadPage(Page)
@@ -163,6 +163,38 @@ Public Class PageTests
             Main.screenshot_preview()
             Assert.IsFalse(Application.OpenForms.OfType(Of ErrorBox).Any)
         End Using
+        Dim saveTo As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N") & ".jpg")
+        Main.SaveFileDialog1.FileName = saveTo
+        Dim clicker As New Timer With {.Interval = 300}
+        AddHandler clicker.Tick, Sub()
+                                     Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal And f.Visible)
+                                     If dialog Is Nothing Then Return
+                                     clicker.Dispose()
+                                     CType(dialog.AcceptButton, Button).PerformClick()
+                                 End Sub
+        clicker.Start()
+        Main.screenshot_save()
+        Assert.AreEqual(New Drawing.Size(190, 640), Drawing.Image.FromFile(saveTo).Size)
+        Assert.AreEqual(saveTo, ValdaTor.My.Settings.imgsaveto)
+    End Sub
+
+    ' J8d: the preview goes to imgur (the stand-in server, through the https tunnel under the
+    ' certificate Mono was made to trust) and the link of the id that comes back goes into the page.
+    <Test>
+    Public Sub PreviewIsUploadedToImgur()
+        LoadPage(Page)
+        Using game = OpenGame(DraftPicture(True))
+            Main.screenshot_take_window()
+        End Using
+        Dim sent As Byte() = Convert.FromBase64String(PageElement("screenshot_preview").GetAttribute("src").Substring(22))
+        Dim id As String = BitConverter.ToString(Security.Cryptography.MD5.Create().ComputeHash(sent)).Replace("-", "").ToLower.Substring(0, 7)
+        Answer(DialogResult.OK)
+        Main.screenshot_upload("imgur")
+        Assert.IsTrue(Pump(Function() PageElement("screenshot_imgur_link").GetAttribute("innerhtml").Contains("http://www.imgur.com/" & id), 30))
+        Assert.AreEqual("display:block;", PageElement("screenshot_upload_menu").Style)
+        For Each box In Application.OpenForms.OfType(Of ErrorBox).ToArray ' the link's desktop browser (see README)
+            box.Close()
+        Next
     End Sub
 
 End Class

@@ -1,6 +1,5 @@
-' Stand-in for the maker's server www.valdator.example and for www.deckstats.example, for local runs
-' and tests (https, such as api.imgur.com, is refused).
-' This file: the routes and what they answer.
+' Stand-in for the maker's server www.valdator.example, www.deckstats.example and api.imgur.com,
+' for local runs and tests. This file: the routes and what they answer.
 '
 ' Pages are well-formed XHTML (one <html> root, no DOCTYPE, no namespace, no &nbsp;, scripts wrapped in
 ' //<![CDATA[ ... //]]>) because the stand-in browser engine loads them with System.Xml.XmlDocument and
@@ -18,9 +17,9 @@ Module Pages
     ReadOnly Latin1 As Encoding = Encoding.GetEncoding(28591)
 
     Function Route(r As Req) As Resp
-        If r.Method = "CONNECT" Then ' https through the proxy: would need a certificate the client trusts
-            Return New Resp(502, "text/plain; charset=utf-8", "no https here: the stand-in server answers plain http only",
-                            "refused the https tunnel to " & r.Target & " (no trusted certificate)")
+        If r.Method = "CONNECT" Then ' https to a host without a certificate (see Server.Serve)
+            Return New Resp(502, "text/plain; charset=utf-8", "no https to " & r.Host & " here: the stand-in server has no certificate for it",
+                            "refused the https tunnel to " & r.Target & " (no certificate)")
         End If
         Dim host = r.Host.Replace("www.", "")
         Select Case True
@@ -30,6 +29,7 @@ Module Pages
                 Return New Resp(200, "text/plain; charset=utf-8", If(Server.Store.Offline, "0", "1"))
             Case host = "valdator.example" AndAlso r.Path = "/replays/upload.php" : Return Upload(r)
             Case host = "deckstats.example" AndAlso r.Path = "/deckpopout.php" : Return DeckPopout(r)
+            Case host = "api.imgur.com" AndAlso r.Path = "/3/image.xml" : Return Imgur(r)
         End Select
         Return NotFound(r)
     End Function
@@ -268,4 +268,23 @@ function builddeck() {
         Return Page(200, "Deck " & id, script, $"<h1>Deck {id}</h1>{vbLf}<table id='list'>{vbLf}{rows}{vbLf}</table>", "deck " & id)
     End Function
 
+    ' ---- https://api.imgur.com/3/image.xml (through the tunnel, see Server.Serve) ----
+    ' POST image=BASE64 [title=...] with an Authorization header; the id of the image comes back in
+    ' imgur's XML, made from the MD5 of the image's bytes.
+    Function Imgur(r As Req) As Resp
+        Dim fail = Function(code As Integer, msg As String) New Resp(code, "text/xml; charset=utf-8",
+            $"<?xml version=""1.0"" encoding=""utf-8""?>{vbLf}<data type=""array"" success=""0"" status=""{code}""><error>{X(msg)}</error></data>", "imgur error: " & msg)
+        If r.Method <> "POST" Then Return fail(405, "POST an image")
+        If Not Regex.IsMatch(r.H("Authorization"), "^(Client-ID|Bearer) +\S+$") Then Return fail(401, "Authentication required")
+        Dim form As New Dictionary(Of String, String)(StringComparer.Ordinal)
+        Server.ParseForm(Latin1.GetString(r.Body), form)
+        Dim img As Byte() = {}
+        Try
+            img = Convert.FromBase64String(If(form.ContainsKey("image"), form("image"), ""))
+        Catch ex As FormatException
+        End Try
+        If img.Length = 0 Then Return fail(400, "Invalid image: send form field image as base64")
+        Dim id = Server.Md5Hex(img).Substring(0, 7)
+        Return New Resp(200, "text/xml; charset=utf-8", $"<?xml version=""1.0"" encoding=""utf-8""?>{vbLf}<data type=""array"" success=""1"" status=""200""><id>{id}</id></data>", "imgur image " & id & " (" & img.Length & " bytes" & If(form.ContainsKey("title"), ", title " & form("title"), "") & ")")
+    End Function
 End Module

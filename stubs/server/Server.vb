@@ -1,6 +1,5 @@
-' Stand-in for the maker's server www.valdator.example and for www.deckstats.example, for local runs
-' and tests (https, such as api.imgur.com, is refused).
-' This file: start-up, stdin commands, the HTTP/1.1 plumbing and the
+' Stand-in for the maker's server www.valdator.example, www.deckstats.example and api.imgur.com,
+' for local runs and tests. This file: start-up, stdin commands, the HTTP/1.1 plumbing and the
 ' state kept in the data folder. The answers themselves are in Pages.vb.
 '
 ' Run: mono bin/StandInServer.exe [port] [datafolder]     (port 8377, data folder "serverdata" beside the exe)
@@ -9,11 +8,17 @@
 ' A TcpListener on 127.0.0.1 is used rather than HttpListener: Mono's HttpListener answers 400 for a
 ' foreign host under an http://127.0.0.1:PORT/ prefix and binds every interface for http://+:PORT/,
 ' and it cannot see CONNECT. Keep-alive is off: every answer closes the connection.
+' https arrives through the same proxy as CONNECT host:443. For a host with a certificate HOST.pfx beside
+' the exe (stubs/server/cert.sh makes api.imgur.com.pfx and has Mono trust it) the tunnel is answered
+' with TLS under that certificate and the request inside it is served as any other; else it is refused.
 Option Strict Off
 Imports System.IO
 Imports System.Net
+Imports System.Net.Security
 Imports System.Net.Sockets
+Imports System.Security.Authentication
 Imports System.Security.Cryptography
+Imports System.Security.Cryptography.X509Certificates
 Imports System.Text
 Imports System.Threading
 
@@ -99,10 +104,19 @@ Module Server
         Dim req As Req = Nothing, resp As Resp
         Using c
             Try
-                Dim s = c.GetStream()
+                Dim s As Stream = c.GetStream()
                 s.ReadTimeout = 20000 : s.WriteTimeout = 20000
                 Try
                     If Not ReadRequest(s, req) Then Return ' connection closed before a request
+                    Dim pfx = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, req.Host & ".pfx")
+                    If req.Method = "CONNECT" AndAlso File.Exists(pfx) Then
+                        Dim ok = Encoding.ASCII.GetBytes("HTTP/1.1 200 Connection established" & vbCrLf & vbCrLf)
+                        s.Write(ok, 0, ok.Length)
+                        Dim tls As New SslStream(s)
+                        tls.AuthenticateAsServer(New X509Certificate2(pfx, ""), False, SslProtocols.Tls12, False)
+                        s = tls : req = Nothing
+                        If Not ReadRequest(s, req, "https://") Then Return
+                    End If
                     resp = Pages.Route(req)
                 Catch ex As HttpError
                     resp = New Resp(ex.Code, "text/plain; charset=utf-8", ex.Message)
@@ -144,7 +158,7 @@ Module Server
 
     ' Minimal HTTP/1.1 request reader: request line, headers, Content-Length body (no chunked bodies).
     ' req is filled in as soon as its request line is read, so a request refused later still has a log line.
-    Function ReadRequest(s As NetworkStream, ByRef req As Req) As Boolean
+    Function ReadRequest(s As Stream, ByRef req As Req, Optional scheme As String = "http://") As Boolean
         Dim buf(65535) As Byte, n = 0, hdrEnd = -1
         Dim crlf2 = Encoding.ASCII.GetBytes(vbCrLf & vbCrLf)
         Do
@@ -178,7 +192,7 @@ Module Server
             req.Host = req.H("Host").Split(":"c)(0).ToLowerInvariant()
             Dim q = t.IndexOf("?"c)
             req.Path = If(q < 0, t, t.Substring(0, q)) : rawQuery = If(q < 0, "", t.Substring(q))
-            req.Url = "http://" & If(req.Host = "", "?", req.Host) & t
+            req.Url = scheme & If(req.Host = "", "?", req.Host) & t
         Else
             Throw New HttpError(400, "bad request target")
         End If
