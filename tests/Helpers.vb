@@ -113,3 +113,26 @@ Module Helpers
     End Function
 
 End Module
+
+' A fixture whose tests make replays in the program's own replay folders: each test removes those it made.
+Public MustInherit Class ReplayFixture
+
+    Private before As String()
+
+    Private Shared Function ReplayFiles() As String()
+        Return Directory.GetFiles(Path.Combine(AppFolder, "replay"), "*", SearchOption.AllDirectories)
+    End Function
+
+    <SetUp>
+    Public Sub NoteReplays()
+        before = ReplayFiles()
+    End Sub
+
+    <TearDown>
+    Public Sub RemoveReplaysMade()
+        For Each made As String In ReplayFiles().Except(before)
+            File.Delete(made)
+        Next
+    End Sub
+
+End Class

@@ -4,6 +4,7 @@ Imports NUnit.Framework
 
 <TestFixture>
 Public Class ReplayTests
+    Inherits ReplayFixture
 
     Const FilenameLine As String = "(Filename: C:/buildslave/unity/build/artifacts/generated/common/runtime/UnityEngineDebugBindings.gen.cpp Line: 10042)"
 

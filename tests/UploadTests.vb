@@ -7,6 +7,7 @@ Imports NUnit.Framework
 ' Replay upload (Timer5) and the replay counters, with the stand-in server.
 <TestFixture>
 Public Class UploadTests
+    Inherits ReplayFixture
 
     Private Function Folder(ByVal name As String) As String
         Return Path.Combine(AppFolder, "replay", name)

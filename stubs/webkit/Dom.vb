@@ -225,7 +225,7 @@ Namespace Mono.WebKit
 
         ' IE's value: a select's selected option (else its first), an option's value (else its text),
         ' a textarea's text, "on" for a checkbox or radio without one.
-        Private Shared Function Value(e As XmlElement) As String
+        Friend Shared Function Value(e As XmlElement) As String
             Select Case e.LocalName.ToLowerInvariant()
                 Case "select"
                     Dim opts = Doc.Find(e, "option")
@@ -237,6 +237,21 @@ Namespace Mono.WebKit
                     If Not e.HasAttribute("value") AndAlso {"checkbox", "radio"}.Contains(e.GetAttribute("type").ToLowerInvariant()) Then Return "on"
                     Return e.GetAttribute("value")
             End Select
+        End Function
+
+        ' The console's ":show ID": "#id", then checked (checkbox, radio), src (img; a data: URL by its
+        ' length) or value (input, select, textarea), then the inner text.
+        Friend Function Shown() As String
+            Dim t = X.GetAttribute("type").ToLowerInvariant(), s = "#" & X.GetAttribute("id")
+            If Tag = "input" AndAlso (t = "checkbox" OrElse t = "radio") Then
+                s &= " checked=" & GetAttribute("checked")
+            ElseIf Tag = "img" Then
+                Dim src = GetAttribute("src")
+                s &= " src=" & If(src.StartsWith("data:", StringComparison.OrdinalIgnoreCase), "data: (" & src.Length & " characters)", src)
+            ElseIf {"input", "select", "textarea"}.Contains(Tag) Then
+                s &= " value=""" & GetAttribute("value") & """"
+            End If
+            Return s & " text=""" & Regex.Replace(X.InnerText, "\s+", " ").Trim() & """"
         End Function
 
         Public Property InnerHTML As String

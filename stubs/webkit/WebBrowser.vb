@@ -5,7 +5,8 @@
 ' runs no script. Script the host calls (InvokeScript, InvokeMember) is printed on stdout as
 ' "<FormName> name(args)"; lines "<FormName> name(args)" on stdin (or Command) call that form's
 ' ObjectForScripting, as the page would through window.external; "<FormName> :newwindow <url>" sets the
-' status text and raises NewWindow.
+' status text and raises NewWindow; ":click ID", ":select ID VALUE" and ":show ID" act on the page's
+' elements as a person would (Engine.Act), ":show" printing one line.
 ' VB cannot declare IWebBrowser's CreateNewWindow event (its delegate returns Boolean), so the engine is
 ' handed out as a remoting proxy: calls on the interfaces go by name to plain classes, missing members
 ' answer a default, and events are kept by the proxy. MONO_WEBKIT_TRACE=1 lists the missing members called.
@@ -83,7 +84,8 @@ Namespace Mono.WebKit
         End Sub
 
         ''' <summary>One line as the page would act: "Form1 prescan()", "Form1 clientsaved('abc')",
-        ''' "Form2 resizeform(500)", "Form1 :newwindow http://...". Runs on the UI thread: at once when called
+        ''' "Form2 resizeform(500)", "Form1 :newwindow http://...",
+        ''' "Form1 :click nav_replays", "Form1 :select options_profile fast", "Form1 :show card1". Runs on the UI thread: at once when called
         ''' there, else through BeginInvoke. A line for a form whose page has not loaded yet waits for a load.</summary>
         Public Shared Sub Command(line As String)
             Try
@@ -131,6 +133,11 @@ Namespace Mono.WebKit
             Try
                 If cmd.StartsWith(":newwindow") Then
                     target.NewWindow(cmd.Substring(10).Trim())
+                    Return
+                End If
+                Dim a = Regex.Match(cmd, "^:(click|select|show)\s+(\S+)\s*(.*)$")
+                If a.Success Then
+                    target.Act(a.Groups(1).Value, a.Groups(2).Value, a.Groups(3).Value)
                     Return
                 End If
                 Dim c = Regex.Match(cmd, "^(?:window\.external\.)?([A-Za-z_$][\w$]*)\s*\((.*)\)$", RegexOptions.Singleline)
@@ -297,6 +304,27 @@ Namespace Mono.WebKit
             Px.Fire("StatusChanged", New StatusChangedEventArgs(url, 0)) ' WebBrowser.StatusText
             ' WebBrowser.NewWindow answers its Cancel; a window that is not cancelled is printed as opened.
             If Not CBool(Px.Fire("CreateNewWindow", New CreateNewWindowEventArgs(False))) Then WebBrowser.Print(FormName, "window.open(""" & url & """)")
+        End Sub
+
+        ' The console's ":click ID" (a link is followed, or raises NewWindow when its target is _blank; an
+        ' element holding a link clicks that; a checkbox toggles), ":select ID VALUE" and ":show ID".
+        Friend Sub Act(verb As String, id As String, value As String)
+            Dim x = Doc.Find(Page.Xml, "*").FirstOrDefault(Function(e) e.GetAttribute("id") = id)
+            If x Is Nothing Then Throw New ArgumentException("no element " & id)
+            Dim el As New Elem With {.D = Page, .X = x}
+            If verb = "show" Then
+                WebBrowser.Print(FormName, el.Shown())
+            ElseIf verb = "select" Then
+                If el.Tag <> "select" OrElse Not Doc.Find(x, "option").Any(Function(o) Elem.Value(o) = value) Then Throw New ArgumentException("no option " & value & " in " & id)
+                el.SetAttribute("value", value)
+            ElseIf el.Tag = "input" AndAlso x.GetAttribute("type").ToLowerInvariant() = "checkbox" Then
+                el.SetAttribute("checked", CStr(Not x.HasAttribute("checked")))
+            Else
+                Dim link = If(el.Tag = "a", x, Doc.Find(x, "a").FirstOrDefault())
+                If link Is Nothing Then Throw New ArgumentException(id & " is no link or checkbox")
+                Dim href = New Elem With {.D = Page, .X = link}.GetAttribute("href")
+                If link.GetAttribute("target").ToLowerInvariant() = "_blank" Then NewWindow(href) Else Go(href)
+            End If
         End Sub
 
         ' On a pool thread; a failed load still completes, with an empty page.
