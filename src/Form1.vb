@@ -256,6 +256,11 @@ Public Class Form1
             End Using
 
         Catch ex As Exception
+            ' An archive cut short by a failed write is removed, so the game is prepared again.
+            If hash <> "" Then
+                File.Delete(My.Application.Info.DirectoryPath & "\replay\recorded\" & hash & ".gz")
+                File.Delete(My.Application.Info.DirectoryPath & "\replay\guest\" & hash & ".gz")
+            End If
         Finally
         End Try
         updatet4()

@@ -12,8 +12,9 @@ Public Class Form2
             ' against a half-loaded deck page.
             Timer1.Enabled = False
             ' Zero makes the next read rescan from the last CREATE_GAME marker rather than only
-            ' appended text.
+            ' appended text, and the rescan removes every card drawn so far from the new page.
             hslog_last = 0
+            cardrawlist.Clear()
             WebBrowser1.Navigate("http://www.deckstats.example/deckpopout.php?id=" & TextBox1.Text)
         End If
     End Sub
@@ -128,11 +129,14 @@ Public Class Form2
                             Dim NewData As String = data.Substring(hslog_last)
                             check_log(NewData)
                         ElseIf hslog_last > data.Length Then
+                            ' A shorter log is a new one: the next tick reads it from its last
+                            ' CREATE_GAME marker.
                             hslog_last = 0
+                            Return
                         End If
 
 
-                        ' Every branch records the current length, so the next tick reads only
+                        ' The other branches record the current length, so the next tick reads only
                         ' text appended after it.
                         hslog_last = data.Length
 

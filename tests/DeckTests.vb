@@ -37,6 +37,10 @@ Public Class DeckTests
             File.AppendAllText(log, Move(5, "EX1_029", "FRIENDLY HAND -> FRIENDLY DECK") & Move(6, "CS2_023", "FRIENDLY DECK -> FRIENDLY HAND"))
             Assert.IsTrue(Pump(Function() calls.ToString.Contains("Form2 removecard(""CS2_023"")"), 5))
             StringAssert.Contains("Form2 addcard(""EX1_029"")", calls.ToString)
+            ' Loading the deck again mid-game removes the cards drawn so far from the new page.
+            calls.GetStringBuilder.Clear()
+            deck.Button1.PerformClick()
+            Assert.IsTrue(Pump(Function() calls.ToString.Contains("Form2 removecard(""CS2_023"")"), 15))
             ValdaTor.hslog_last = 0
             File.AppendAllText(log, "[Power] GameState.DebugPrintPower() - TAG_CHANGE Entity=GameEntity tag=STEP value=FINAL_GAMEOVER" & vbCrLf)
             Assert.IsTrue(Pump(Function() calls.ToString.Contains("Form2 builddeck()"), 5))
