@@ -21,7 +21,7 @@ Public Class Form1
     Dim th3 As BackgroundWorker
     Dim th4 As BackgroundWorker
 
-    Private Delegate Sub DoStuffDelegate(ByVal control As Control, ByVal message As String)
+    Private Delegate Sub UpdateControlDelegate(ByVal control As Control, ByVal message As String)
 
     Private Declare Function GetKeyPress Lib "user32" _
     Alias "GetAsyncKeyState" (ByVal key As Integer) As Integer
@@ -47,7 +47,7 @@ Public Class Form1
     Public Declare Function ScreenToClient Lib "user32" (ByVal hwnd As Integer, ByRef lpPoint As POINTAPI) As Integer
     Public Declare Function GetAsyncKeyState Lib "user32.dll" (ByVal nVirtKey As System.Windows.Forms.Keys) As Short
 
-    Private Sub th_dostuff()
+    Private Sub th_scancard1()
         Dim cards As New Dictionary(Of String, Double)
         Dim similarity As Double = 0.875
         Dim tm As New AForge.Imaging.ExhaustiveTemplateMatching(similarity)
@@ -82,7 +82,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub th_dostuff2()
+    Private Sub th_scancard2()
         Dim cards As New Dictionary(Of String, Double)
         Dim similarity As Double = 0.875
         Dim tm As New AForge.Imaging.ExhaustiveTemplateMatching(similarity)
@@ -115,7 +115,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub th_dostuff3()
+    Private Sub th_scancard3()
         Dim cards As New Dictionary(Of String, Double)
         Dim similarity As Double = 0.875
         Dim tm As New AForge.Imaging.ExhaustiveTemplateMatching(similarity)
@@ -150,7 +150,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub th_dostuff4()
+    Private Sub th_recordreplay()
         Dim fstream As IO.FileStream
         Dim streamReader As IO.StreamReader
         Dim log_m As String
@@ -303,15 +303,15 @@ Public Class Form1
                     hsimagec = img_shrink(hsimagec, 0)
 
                     th = New BackgroundWorker
-                    AddHandler th.DoWork, AddressOf th_dostuff
+                    AddHandler th.DoWork, AddressOf th_scancard1
                     If th.IsBusy Then th.CancelAsync()
                     th.RunWorkerAsync()
                     th2 = New BackgroundWorker
-                    AddHandler th2.DoWork, AddressOf th_dostuff2
+                    AddHandler th2.DoWork, AddressOf th_scancard2
                     If th2.IsBusy Then th2.CancelAsync()
                     th2.RunWorkerAsync()
                     th3 = New BackgroundWorker
-                    AddHandler th3.DoWork, AddressOf th_dostuff3
+                    AddHandler th3.DoWork, AddressOf th_scancard3
                     If th3.IsBusy Then th3.CancelAsync()
                     th3.RunWorkerAsync()
                 Else
@@ -334,7 +334,7 @@ Public Class Form1
         Try
             If InvokeRequired Then
 
-                Invoke(New DoStuffDelegate(AddressOf updatecontrol), New Object() {control, text})
+                Invoke(New UpdateControlDelegate(AddressOf updatecontrol), New Object() {control, text})
             Else
                 control.Text = text
                 Button3.Enabled = True
@@ -358,7 +358,7 @@ Public Class Form1
     Private Sub updatet4()
         Try
             If InvokeRequired Then
-                Invoke(New DoStuffDelegate(AddressOf updatet4), New Object() {Nothing, Nothing})
+                Invoke(New UpdateControlDelegate(AddressOf updatet4), New Object() {Nothing, Nothing})
 
             Else
                 Timer4.Enabled = True
@@ -434,15 +434,15 @@ Public Class Form1
                     hsimagec = img_shrink(hsimagec, 0)
 
                     th = New BackgroundWorker
-                    AddHandler th.DoWork, AddressOf th_dostuff
+                    AddHandler th.DoWork, AddressOf th_scancard1
                     If th.IsBusy Then th.CancelAsync()
                     th.RunWorkerAsync()
                     th2 = New BackgroundWorker
-                    AddHandler th2.DoWork, AddressOf th_dostuff2
+                    AddHandler th2.DoWork, AddressOf th_scancard2
                     If th2.IsBusy Then th2.CancelAsync()
                     th2.RunWorkerAsync()
                     th3 = New BackgroundWorker
-                    AddHandler th3.DoWork, AddressOf th_dostuff3
+                    AddHandler th3.DoWork, AddressOf th_scancard3
                     If th3.IsBusy Then th3.CancelAsync()
                     th3.RunWorkerAsync()
 
@@ -2218,7 +2218,7 @@ Public Class Form1
                 If My.Settings.options_rr Then
                     Timer4.Enabled = False
                     th4 = New BackgroundWorker
-                    AddHandler th4.DoWork, AddressOf th_dostuff4
+                    AddHandler th4.DoWork, AddressOf th_recordreplay
                     If th4.IsBusy Then th4.CancelAsync()
                     th4.RunWorkerAsync()
                 End If

@@ -28,7 +28,7 @@ Module Module1
     ' Form1's fixed coordinates assume the game's screens at this size.
     Public Const hs_width As Integer = 1024
     Public Const hs_height As Integer = 768
-    ' The three cards of the draft screen, around the slots that th_dostuff to th_dostuff3 read.
+    ' The three cards of the draft screen, around the slots that th_scancard1 to th_scancard3 read.
     Public pos_card1 As New Rectangle(95, 120, 200, 290)
     Public pos_card2 As New Rectangle(293, 120, 200, 290)
     Public pos_card3 As New Rectangle(491, 120, 200, 290)

@@ -34,7 +34,7 @@ Public Class ReplayTests
         Next
         Main.Timer4.Interval = 50
         Main.Timer4.Enabled = True
-        ' Timer4 stops while th_dostuff4 runs and is started again when it has finished.
+        ' Timer4 stops while th_recordreplay runs and is started again when it has finished.
         Pump(Function() Not Main.Timer4.Enabled, 5)
         Pump(Function() Main.Timer4.Enabled, 10)
         Main.Timer4.Enabled = False

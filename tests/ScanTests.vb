@@ -4,11 +4,11 @@ Imports NUnit.Framework
 <TestFixture>
 Public Class ScanTests
 
-    ' J2's matching: th_dostuff reads slot 1 of the capture against every card picture.
+    ' J2's matching: th_scancard1 reads slot 1 of the capture against every card picture.
     <Test>
     Public Sub SlotMatchesItsCardOrIsUnknown()
         Dim form = Main
-        Dim scan As MethodInfo = GetType(ValdaTor.Form1).GetMethod("th_dostuff", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim scan As MethodInfo = GetType(ValdaTor.Form1).GetMethod("th_scancard1", BindingFlags.NonPublic Or BindingFlags.Instance)
 
         ValdaTor.hsimage = DraftPicture(False, "1a9tJoW")
         scan.Invoke(form, Nothing)
