@@ -1850,44 +1850,40 @@ Public Class Form1
             If My.Settings.options_cc Then Me.WebBrowser1.Document.GetElementById("options_cc").SetAttribute("checked", "checked")
             If My.Settings.options_other Then Me.WebBrowser1.Document.GetElementById("options_other").SetAttribute("checked", "checked")
 
-            Dim test As HtmlElement = Me.WebBrowser1.Document.GetElementById("screenshot_quality")
+            Dim quality_select As HtmlElement = Me.WebBrowser1.Document.GetElementById("screenshot_quality")
 
-            Dim collection As HtmlElementCollection = test.GetElementsByTagName("option")
+            Dim quality_options As HtmlElementCollection = quality_select.GetElementsByTagName("option")
             ' Get the potentially matching items
-            Dim a_test As HtmlElement
-            Dim a_test2 As HtmlElement
+            Dim quality_option As HtmlElement
+            Dim quality_default As HtmlElement
             Try
-                a_test = Linq.Enumerable.First(Of HtmlElement)( _
-                    Linq.Enumerable.Cast(Of HtmlElement)(collection), _
-                    (Function(el) el.GetAttribute("value") = My.Settings.options_screenshot_quality))
-                a_test.SetAttribute("selected", "true")
+                quality_option = quality_options.Cast(Of HtmlElement).First( _
+                    Function(el) el.GetAttribute("value") = My.Settings.options_screenshot_quality)
+                quality_option.SetAttribute("selected", "true")
 
             Catch
                 ' If nothing is selected, select something
-                a_test2 = Linq.Enumerable.First(Of HtmlElement)( _
-                    Linq.Enumerable.Cast(Of HtmlElement)(collection), _
-                    (Function(el) el.GetAttribute("value") = "85"))
-                a_test2.SetAttribute("selected", "true")
+                quality_default = quality_options.Cast(Of HtmlElement).First( _
+                    Function(el) el.GetAttribute("value") = "85")
+                quality_default.SetAttribute("selected", "true")
             End Try
 
-            Dim test2 As HtmlElement = Me.WebBrowser1.Document.GetElementById("options_profile")
+            Dim profile_select As HtmlElement = Me.WebBrowser1.Document.GetElementById("options_profile")
 
-            Dim collection2 As HtmlElementCollection = test2.GetElementsByTagName("option")
+            Dim profile_options As HtmlElementCollection = profile_select.GetElementsByTagName("option")
             ' Get the potentially matching items
-            Dim a_test_2 As HtmlElement
-            Dim a_test2_2 As HtmlElement
+            Dim profile_option As HtmlElement
+            Dim profile_default As HtmlElement
             Try
-                a_test_2 = Linq.Enumerable.First(Of HtmlElement)( _
-                    Linq.Enumerable.Cast(Of HtmlElement)(collection2), _
-                    (Function(el) el.GetAttribute("value") = My.Settings.options_profile))
-                a_test_2.SetAttribute("selected", "true")
+                profile_option = profile_options.Cast(Of HtmlElement).First( _
+                    Function(el) el.GetAttribute("value") = My.Settings.options_profile)
+                profile_option.SetAttribute("selected", "true")
 
             Catch
                 ' If nothing is selected, select something
-                a_test2_2 = Linq.Enumerable.First(Of HtmlElement)( _
-                    Linq.Enumerable.Cast(Of HtmlElement)(collection2), _
-                    (Function(el) el.GetAttribute("value") = "av"))
-                a_test2_2.SetAttribute("selected", "true")
+                profile_default = profile_options.Cast(Of HtmlElement).First( _
+                    Function(el) el.GetAttribute("value") = "av")
+                profile_default.SetAttribute("selected", "true")
             End Try
 
             WebBrowser1.Document.GetElementById("options_folder").InnerHtml = My.Settings.folder
