@@ -1912,31 +1912,30 @@ Public Class Form1
         Try
 
             If (My.Settings.options_select = True) And (My.Settings.options_alternative_capture = False) Then
-                Dim test As Long
                 If (Not GetAsyncKeyState(System.Windows.Forms.Keys.LButton) = 0) Then
                     Timer2.Enabled = False
                     Timer3.Enabled = True
 
                     If Not WebBrowser1.Document.GetElementById("card1") Is Nothing Then
                         Dim point As POINTAPI
-                        test = GetCursorPos(point)
+                        GetCursorPos(point)
 
-                        Dim childhandle As Integer = FindWindowEx(CInt(0), CInt(0), vbNullString, "Valdator.com Client v" & My.Application.Info.Version.ToString)
-                        Dim myhandle = CInt(getHShandle())
+                        Dim clienthandle As Integer = FindWindowEx(0, 0, vbNullString, "Valdator.com Client v" & My.Application.Info.Version.ToString)
+                        Dim hshandle = CInt(getHShandle())
 
-                        ScreenToClient(childhandle, point)
+                        ScreenToClient(clienthandle, point)
 
-                        If (foregroundhandle = myhandle Or foregroundhandle = childhandle) And myhandle Then
+                        If (foregroundhandle = hshandle Or foregroundhandle = clienthandle) And hshandle Then
 
-                            If (foregroundhandle = childhandle) And (point.x > 0 And point.x < Me.Width And point.y > -30 And point.y < Me.Height) Then
+                            If (foregroundhandle = clienthandle) And (point.x > 0 And point.x < Me.Width And point.y > -30 And point.y < Me.Height) Then
                                 Debug.Print("inside")
                             Else
                                 Dim scrnCap As New ScreenShot.ScreenCapture
-                                hsimageb = scrnCap.CaptureWindow(myhandle)
+                                hsimageb = scrnCap.CaptureWindow(hshandle)
 
                                 If hsimageb.Width > 800 And hsimageb.Height > 600 Then
-                                    test = GetCursorPos(point)
-                                    Dim i2 As Integer = ScreenToClient(myhandle, point)
+                                    GetCursorPos(point)
+                                    ScreenToClient(hshandle, point)
 
                                     Dim pos = g_pos(hsimageb, New Point(point.x, point.y))
                                     If pos Is Nothing Then pos = New Point
@@ -2070,7 +2069,7 @@ Public Class Form1
                                 End If
                             End If
                         Else
-                            Debug.Print("hs not topmost or no handle " & foregroundhandle & " " & myhandle & GetForeground() & " " & Getcaption() & " " & myhandle)
+                            Debug.Print("hs not topmost or no handle " & foregroundhandle & " " & hshandle & GetForeground() & " " & Getcaption() & " " & hshandle)
                         End If
                     Else
                         Debug.Print("card1 not found")
