@@ -562,7 +562,7 @@ Public Class Form1
 
             Dim test = New AForge.Imaging.ExhaustiveTemplateMatching(0.875).ProcessImage(My.Resources.ResourceManager.GetObject("card_0ibKApG"), My.Resources.ResourceManager.GetObject("card_0ibKApG"))
 
-            RegisterHotKey(Me.Handle, 100, 0, &H71)
+            RegisterHotKey(Me.Handle, 100, 0, Keys.F2)
             _cards.Add("0ibKApG", "Bluegill Warrior")
             _cards.Add("1a9tJoW", "Chillwind Yeti")
             _cards.Add("1K31c7I", "Headcrack")
@@ -1791,7 +1791,7 @@ Public Class Form1
                     If Not resultz = "" Then reqparm.Add("title", resultz)
 
                     Dim uri As New Uri("https://api.imgur.com/3/image.xml")
-                    wc.UploadValuesAsync(New Uri("https://api.imgur.com/3/image.xml"), "POST", reqparm)
+                    wc.UploadValuesAsync(uri, "POST", reqparm)
 
                 End Using
 
@@ -1912,7 +1912,7 @@ Public Class Form1
         Try
 
             If (My.Settings.options_select = True) And (My.Settings.options_alternative_capture = False) Then
-                If (Not GetAsyncKeyState(System.Windows.Forms.Keys.LButton) = 0) Then
+                If (Not GetAsyncKeyState(Keys.LButton) = 0) Then
                     Timer2.Enabled = False
                     Timer3.Enabled = True
 
@@ -2087,7 +2087,7 @@ Public Class Form1
 
     Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         Try
-            If GetAsyncKeyState(System.Windows.Forms.Keys.LButton) = 0 Then
+            If GetAsyncKeyState(Keys.LButton) = 0 Then
                 Timer3.Enabled = False
                 Timer2.Enabled = True
             End If
@@ -2128,7 +2128,7 @@ Public Class Form1
     Private Sub UploadValuesCompleted(ByVal sender As Object, ByVal e As UploadValuesCompletedEventArgs)
         Try
             Dim response As Byte() = e.Result
-            Dim responseString As [String] = (New UTF8Encoding()).GetString(response)
+            Dim responseString As String = (New UTF8Encoding()).GetString(response)
             Debug.Print(responseString)
 
             Dim doc As New XmlDocument
@@ -2170,7 +2170,7 @@ Public Class Form1
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
-            Dim handle = CType(GetForegroundWindow, Int32)
+            Dim handle = CInt(GetForegroundWindow())
 
             If Not handle = 0 Then
                 foregroundhandle = handle
@@ -2183,17 +2183,17 @@ Public Class Form1
                     Dim di As New IO.DirectoryInfo(My.Application.Info.DirectoryPath & "\replay\failed")
                     Dim aryFi As IO.FileInfo() = di.GetFiles()
 
-                    WebBrowser1.Document.GetElementById("r_uf").InnerHtml = Val(aryFi.Length)
+                    WebBrowser1.Document.GetElementById("r_uf").InnerHtml = aryFi.Length
 
                     di = New IO.DirectoryInfo(My.Application.Info.DirectoryPath & "\replay\guest")
                     aryFi = di.GetFiles()
 
-                    WebBrowser1.Document.GetElementById("r_guest").InnerHtml = Val(aryFi.Length)
+                    WebBrowser1.Document.GetElementById("r_guest").InnerHtml = aryFi.Length
 
                     di = New IO.DirectoryInfo(My.Application.Info.DirectoryPath & "\replay\recorded")
                     aryFi = di.GetFiles()
 
-                    WebBrowser1.Document.GetElementById("r_wfu").InnerHtml = Val(aryFi.Length)
+                    WebBrowser1.Document.GetElementById("r_wfu").InnerHtml = aryFi.Length
 
                 End If
             End If
