@@ -75,7 +75,7 @@ Public Class ScreenCapture
         Public Shared Function SelectObject(ByVal hdc As IntPtr, ByVal hObject As IntPtr) As IntPtr
         End Function
 
-        Public SRCCOPY As Integer = &HCC0020
+        Public Const SRCCOPY As Integer = &HCC0020
 
     End Class
 
@@ -87,8 +87,6 @@ Public Class ScreenCapture
             Dim hdcSrc As IntPtr, hdcDest As IntPtr, hBitmap As IntPtr, hOld As IntPtr
             Dim width As Integer, height As Integer
             Dim rc As User32.RECT
-            ' Raster operation for a straight source copy, the same value as GDI32.SRCCOPY.
-            Dim scpy As Integer = &HCC0020
             ' GetWindowDC covers the whole window, frame included, matching the outer size from
             ' GetWindowRect.
             hdcSrc = User32.GetWindowDC(handle)
@@ -104,7 +102,7 @@ Public Class ScreenCapture
             hdcDest = GDI32.CreateCompatibleDC(hdcSrc)
             hBitmap = GDI32.CreateCompatibleBitmap(hdcSrc, width, height)
             hOld = GDI32.SelectObject(hdcDest, hBitmap)
-            GDI32.BitBlt(hdcDest, 0, 0, width, height, hdcSrc, 0, 0, scpy)
+            GDI32.BitBlt(hdcDest, 0, 0, width, height, hdcSrc, 0, 0, GDI32.SRCCOPY)
             ' The previous bitmap is put back before DeleteDC so that hBitmap is no longer
             ' selected into a device context when it is converted and deleted.
             GDI32.SelectObject(hdcDest, hOld)
