@@ -13,7 +13,7 @@ Public Class DeckTests
         Return Zone & "id=" & id & " zone=HAND zonePos=1 cardId=" & card & " player=1] zone from " & change & vbCrLf
     End Function
 
-    ' J5: deckpopout opens the deck page of the page's link; the game's log turns into
+    ' deckpopout opens the deck page of the page's link; the game's log turns into
     ' removecard, addcard and builddeck, each drawn card once however often its line is read.
     <Test>
     Public Sub DeckPopoutFollowsTheGameLog()
@@ -68,7 +68,7 @@ Public Class DeckTests
         End Try
     End Sub
 
-    ' J13: a saved deck's link goes into the deck window; an empty one does nothing.
+    ' A saved deck's link goes into the deck window; an empty one does nothing.
     <Test>
     Public Sub SavedDeckLinkGoesIntoTheDeckWindow()
         ValdaTor.My.Forms.Form2.TextBox1.Text = "old"
@@ -81,7 +81,7 @@ Public Class DeckTests
         Next
     End Sub
 
-    ' J14: a link that would open a new window of the page is cancelled.
+    ' A link that would open a new window of the page is cancelled.
     <Test>
     Public Sub LinksDoNotOpenWindowsOfThePage()
         LoadPage("http://www.valdator.example/clientv3.php")

@@ -4,7 +4,7 @@ Imports NUnit.Framework
 <TestFixture>
 Public Class DialogTests
 
-    ' J12: the import-failed dialog names only the cards that were recognised.
+    ' The import-failed dialog names only the cards that were recognised.
     <Test>
     Public Sub ImportFailedNamesTheCardsThatAreNotDefaultGrey()
         Dim form = Main

@@ -4,7 +4,7 @@ Imports NUnit.Framework
 <TestFixture>
 Public Class FolderTests
 
-    ' J6: setHSconfig writes the game's log config; draw tracking runs for a game folder only.
+    ' setHSconfig writes the game's log config; draw tracking runs for a game folder only.
     <Test>
     Public Sub LogConfigIsWrittenAndTrackingFollowsTheFolder()
         Dim config As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Blizzard", "Hearthstone", "log.config")

@@ -15,7 +15,7 @@ Public Class PageTests
         Return Regex.Matches(calls.ToString, Regex.Escape(line)).Count
     End Function
 
-    ' J2: F2 scans the draft screen into the page; a second F2 during the scan does nothing, and
+    ' F2 scans the draft screen into the page; a second F2 during the scan does nothing, and
     ' with cards already in the page F2 asks first.
     <Test>
     Public Sub F2ScansTheDraftIntoThePage()
@@ -43,7 +43,7 @@ Public Class PageTests
         End Using
     End Sub
 
-    ' J3: with options_select on, a left press on a card of the draft screen picks it in the page;
+    ' With options_select on, a left press on a card of the draft screen picks it in the page;
     ' a press on a screen that is not the draft picks nothing.
     <Test>
     Public Sub LeftPressOnADraftCardPicksIt()
@@ -70,7 +70,7 @@ Public Class PageTests
         End Try
     End Sub
 
-    ' J4: deckreset asks; Cancel keeps the page, OK starts a new draft, where F2 does nothing
+    ' deckreset asks; Cancel keeps the page, OK starts a new draft, where F2 does nothing
     ' while a class is to be chosen.
     <Test>
     Public Sub DeckResetAsksThenStartsANewDraft()
@@ -94,7 +94,7 @@ Public Class PageTests
         Assert.AreEqual("", calls.ToString)
     End Sub
 
-    ' J6: changefolder keeps a game folder; another folder is asked about again, then cleared.
+    ' changefolder keeps a game folder; another folder is asked about again, then cleared.
     <Test>
     Public Sub ChangeFolderKeepsOnlyAGameFolder()
         LoadPage(Page)
@@ -114,7 +114,7 @@ Public Class PageTests
         Assert.IsFalse(drawtracking)
     End Sub
 
-    ' J7: setsettings shows ValdaTor.My.Settings in the page's options; savesettings reads them back,
+    ' setsettings shows ValdaTor.My.Settings in the page's options; savesettings reads them back,
     ' switches the replay timers and writes the game's log config.
     <Test>
     Public Sub SettingsGoIntoThePageAndBack()
@@ -148,7 +148,7 @@ Public Class PageTests
         Main.Timer5.Enabled = False
     End Sub
 
-    ' J8: screenshots of the game window and of its deck list go into the page's preview, and
+    ' Screenshots of the game window and of its deck list go into the page's preview, and
     ' from there through preview.jpg to the image viewer, and through the save dialog to a file.
     <Test>
     Public Sub ScreenshotsGoIntoThePreview()
@@ -178,7 +178,7 @@ Public Class PageTests
         Assert.AreEqual(saveTo, ValdaTor.My.Settings.imgsaveto)
     End Sub
 
-    ' J8d: the preview goes to imgur (the stand-in server, through the https tunnel under the
+    ' The preview goes to imgur (the stand-in server, through the https tunnel under the
     ' certificate Mono was made to trust) and the link of the id that comes back goes into the page.
     <Test>
     Public Sub PreviewIsUploadedToImgur()

@@ -40,7 +40,7 @@ Public Class ReplayTests
         Main.Timer4.Enabled = False
     End Sub
 
-    ' J9: the newest finished game lands gzipped in replay\recorded, named by the MD5 of its
+    ' The newest finished game lands gzipped in replay\recorded, named by the MD5 of its
     ' first turn's time, without its Filename: lines.
     <Test>
     Public Sub FinishedGameIsRecordedWithoutFilenameLines()

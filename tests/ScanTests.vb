@@ -4,7 +4,7 @@ Imports NUnit.Framework
 <TestFixture>
 Public Class ScanTests
 
-    ' J2's matching: th_scancard1 reads slot 1 of the capture against every card picture.
+    ' The card scan's matching: th_scancard1 reads slot 1 of the capture against every card picture.
     <Test>
     Public Sub SlotMatchesItsCardOrIsUnknown()
         Dim form = Main

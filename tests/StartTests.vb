@@ -6,7 +6,7 @@ Imports NUnit.Framework
 <TestFixture, Order(0)>
 Public Class StartTests
 
-    ' J1: the main form as the program starts it.
+    ' The main form as the program starts it.
     <Test, Order(0)>
     Public Sub MainFormStartsWithCardTableReplayFoldersAndTimers()
         Dim form = Main
@@ -20,7 +20,7 @@ Public Class StartTests
         Assert.IsTrue(form.Timer4.Enabled And form.Timer5.Enabled)
     End Sub
 
-    ' J1: the page loads at start and its client id and upload key are kept in ValdaTor.My.Settings.
+    ' The page loads at start and its client id and upload key are kept in ValdaTor.My.Settings.
     <Test, Order(1)>
     Public Sub StartKeepsTheClientIdAndKeyOfThePage()
         Assert.IsTrue(Pump(Function() Main.WebBrowser1.Document IsNot Nothing AndAlso Not Main.WebBrowser1.IsBusy, 15))
@@ -30,7 +30,7 @@ Public Class StartTests
         Assert.AreEqual(PageElement("uploadkey").GetAttribute("value"), ValdaTor.My.Settings.uploadkey)
     End Sub
 
-    ' J1: the next start sends the kept client id, so the server answers the same one.
+    ' The next start sends the kept client id, so the server answers the same one.
     <Test, Order(2)>
     Public Sub NextStartSendsTheKeptClientId()
         Dim home As String = Path.Combine(Path.GetTempPath(), "home" & Guid.NewGuid.ToString("N"))

@@ -55,7 +55,7 @@ Public Class UploadTests
         Return Function() Not File.Exists(Path.Combine(Folder("recorded"), name))
     End Function
 
-    ' J10: the server's answer decides where a replay goes; a file that is not .gz is deleted.
+    ' The server's answer decides where a replay goes; a file that is not .gz is deleted.
     <Test>
     Public Sub UploadedReplaysGoWhereTheServerSays()
         Dim game As Byte() = Gzip(GameLog())
@@ -70,7 +70,7 @@ Public Class UploadTests
         Assert.IsFalse(File.Exists(Path.Combine(Folder("failed"), "d.txt")) Or File.Exists(Path.Combine(Folder("uploaded"), "d.txt")))
     End Sub
 
-    ' J10: an invalid key or disabled uploads turn upload off; the replay stays.
+    ' An invalid key or disabled uploads turn upload off; the replay stays.
     <Test>
     Public Sub InvalidKeyOrDisabledUploadsTurnUploadOff()
         ValdaTor.My.Settings.uploadkey = "not-a-key"
@@ -89,7 +89,7 @@ Public Class UploadTests
         End Try
     End Sub
 
-    ' J10: while the server is offline the replay stays and the options say so.
+    ' While the server is offline the replay stays and the options say so.
     <Test>
     Public Sub OfflineServerLeavesTheReplay()
         Session.Tell("offline")
@@ -103,7 +103,7 @@ Public Class UploadTests
         End Try
     End Sub
 
-    ' J11: on the replays page Timer1 writes the counts of the replay folders.
+    ' On the replays page Timer1 writes the counts of the replay folders.
     <Test>
     Public Sub ReplaysPageShowsTheFolderCounts()
         File.WriteAllText(Path.Combine(Folder("recorded"), "g.gz"), "")
@@ -114,7 +114,7 @@ Public Class UploadTests
         Assert.AreEqual(counts, {PageElement("r_uf").InnerHtml, PageElement("r_guest").InnerHtml, PageElement("r_wfu").InnerHtml})
     End Sub
 
-    ' J9 end to end: with recording and upload on, Timer4 records a finished game of the log
+    ' End to end: with recording and upload on, Timer4 records a finished game of the log
     ' and Timer5 uploads it.
     <Test>
     Public Sub FinishedGameIsRecordedThenUploaded()
